@@ -1,0 +1,90 @@
+Partial Public Class frmInterop
+
+    Dim strCrLf As String = vbCrLf
+
+    ' See webreference (proxy) folder to view this methods used by this proxy
+    Private Sub cmbDelphi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDelphi.Click
+        Dim prx As New DelphiRomanArabic.IRomanservice
+        Dim strCurs As Cursor = Cursor.Current
+
+        Cursor.Current = Cursors.WaitCursor
+        ' Lets the wait cursor paint before the blocking web service call.
+        Application.DoEvents()
+
+        With txtDelphiReq
+            ' Text whose leading digits parse above zero (Val gives 2002 for "2002") goes to
+            ' IntToRoman; anything else, including "0" and "MMII", goes to RomanToInt.
+            If Val(.Text) > 0 Then
+
+                txtDelphiResp.Text = prx.IntToRoman(CInt(.Text))
+
+            Else
+
+                ' The box itself is uppercased, so the user sees the exact value sent to
+                ' RomanToInt.
+                .Text = UCase(.Text)
+                txtDelphiResp.Text = CStr(prx.RomanToInt(.Text))
+
+            End If
+        End With
+
+        Cursor.Current = strCurs
+    End Sub
+
+    ' See webreference (proxy) folder to view this methods used by this proxy
+    Private Sub cmbCapeClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCapeClear.Click
+        Dim prxCape As New CapeClearWeather.WeatherSummary
+        Dim prxAppCape As New CapeClearWeather.AirportWeather
+        Dim strCurs As Cursor = Cursor.Current
+
+        Cursor.Current = Cursors.WaitCursor
+        ' Uppercased once here so both getSummary and getSkyConditions receive the same
+        ' identifier.
+        txtCapeReq.Text = UCase(txtCapeReq.Text)
+        Application.DoEvents()
+
+        With txtCapeResp
+            prxCape = prxAppCape.getSummary(txtCapeReq.Text)
+
+            .Text = "Location: " & prxCape.location & strCrLf
+            .Text &= "Temperature: " & prxCape.temp & strCrLf
+            .Text &= "Sky condition: " & prxCape.sky & strCrLf
+            .Text &= "Wind: " & prxCape.wind & strCrLf
+            .Text &= "Visibility: " & prxCape.visibility & strCrLf
+            .Text &= "Barometric pressure: " & prxCape.pressure & strCrLf
+            .Text &= "Humidity: " & prxCape.humidity
+
+            txtSky.Text = prxAppCape.getSkyConditions(txtCapeReq.Text)
+        End With
+
+        Cursor.Current = strCurs
+    End Sub
+
+    ' See webreference (proxy) folder to view this methods used by this proxy
+    Private Sub cmbApache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbApache.Click
+        Dim prxApache As New ChicagoTraffic.ChicagoTravelTimesService
+        Dim strCurs As Cursor = Cursor.Current
+
+        Cursor.Current = Cursors.WaitCursor
+        Application.DoEvents()
+
+        ' A multiline TextBox only breaks lines on CrLf, so bare Lf line ends from the service are
+        ' expanded.
+        txtApacheResp.Text = Replace(prxApache.GetTravelTimes(), vbLf, strCrLf)
+
+        Cursor.Current = strCurs
+    End Sub
+
+    ' See webreference (proxy) folder to view this methods used by this proxy
+    Private Sub cmbApache2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbApache2.Click
+        Dim prxApache2 As New CaliforniaTraffic.CATrafficService
+        Dim strCurs As Cursor = Cursor.Current
+
+        Cursor.Current = Cursors.WaitCursor
+        Application.DoEvents()
+
+        txtApacheCA.Text = "Traffic restrictions" & Replace(prxApache2.getTraffic(txtHighway.Text), vbLf, strCrLf)
+
+        Cursor.Current = strCurs
+    End Sub
+End Class
