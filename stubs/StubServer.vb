@@ -126,9 +126,9 @@ Public Module StubServer
     End Function
 
     ' The lines of a data file beside the exe, less blank lines and # comments, split at "|".
-    Private Function Rows(ByVal file As String) As List(Of String())
+    Private Function Rows(ByVal fileName As String) As List(Of String())
         Dim found As New List(Of String())
-        For Each line As String In System.IO.File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, file))
+        For Each line As String In File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, fileName))
             If line.Trim() <> "" AndAlso Not line.StartsWith("#") Then found.Add(line.Split("|"c))
         Next
         Return found
