@@ -151,9 +151,10 @@ Public Module StubServer
 
     Private Function Traffic(ByVal hwynums As String) As String
         Dim text As String = ""
+        Dim restrictions As List(Of String()) = Rows("california.txt")
         For Each hwy As String In hwynums.Split(","c)
             Dim none As Boolean = True
-            For Each row As String() In Rows("california.txt")
+            For Each row As String() In restrictions
                 If row(0) = hwy.Trim() Then
                     text &= vbLf & "Highway " & row(0) & ": " & row(1)
                     none = False
