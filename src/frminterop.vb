@@ -13,10 +13,12 @@ Partial Public Class frmInterop
 
         With txtDelphiReq
             ' Text whose leading digits parse above zero (Val gives 2002 for "2002") goes to
-            ' IntToRoman; anything else, including "0" and "MMII", goes to RomanToInt.
-            If Val(.Text) > 0 Then
+            ' IntToRoman as its number, or as those digits when other characters follow ("12abc"),
+            ' while that fits an Integer; anything else, including "0" and "MMII", goes to RomanToInt.
+            Dim number As Double = If(IsNumeric(.Text), CDbl(.Text), Val(.Text))
+            If Val(.Text) > 0 AndAlso number <= Integer.MaxValue Then
 
-                txtDelphiResp.Text = prx.IntToRoman(CInt(.Text))
+                txtDelphiResp.Text = prx.IntToRoman(CInt(number))
 
             Else
 

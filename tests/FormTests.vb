@@ -63,6 +63,9 @@ Public Class FormTests
         Box("txtDelphiReq").Text = "2002"
         Click("cmbDelphi")
         Assert.Equal("MMII", Box("txtDelphiResp").Text)
+        Box("txtDelphiReq").Text = "12abc"
+        Click("cmbDelphi")
+        Assert.Equal("XII", Box("txtDelphiResp").Text)
     End Sub
 
     <Fact>
@@ -76,6 +79,8 @@ Public Class FormTests
     <Fact>
     Public Sub DelphiRaisesTheFaultForTextThatIsNoRomanNumeral()
         Box("txtDelphiReq").Text = "Hello"
+        Assert.Throws(Of SoapException)(Sub() Click("cmbDelphi"))
+        Box("txtDelphiReq").Text = "99999999999"
         Assert.Throws(Of SoapException)(Sub() Click("cmbDelphi"))
     End Sub
 
