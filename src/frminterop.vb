@@ -5,7 +5,7 @@ Partial Public Class frmInterop
     ' See webreference (proxy) folder to view this methods used by this proxy
     Private Sub cmbDelphi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbDelphi.Click
         Dim prx As New DelphiRomanArabic.IRomanservice
-        Dim strCurs As Cursor = Cursor.Current
+        Dim oldCursor As Cursor = Cursor.Current
 
         Cursor.Current = Cursors.WaitCursor
         ' Lets the wait cursor paint before the blocking web service call.
@@ -30,14 +30,14 @@ Partial Public Class frmInterop
             End If
         End With
 
-        Cursor.Current = strCurs
+        Cursor.Current = oldCursor
     End Sub
 
     ' See webreference (proxy) folder to view this methods used by this proxy
     Private Sub cmbCapeClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCapeClear.Click
         Dim prxCape As New CapeClearWeather.WeatherSummary
         Dim prxAppCape As New CapeClearWeather.AirportWeather
-        Dim strCurs As Cursor = Cursor.Current
+        Dim oldCursor As Cursor = Cursor.Current
 
         Cursor.Current = Cursors.WaitCursor
         ' Uppercased once here so both getSummary and getSkyConditions receive the same
@@ -59,13 +59,13 @@ Partial Public Class frmInterop
             txtSky.Text = prxAppCape.getSkyConditions(txtCapeReq.Text)
         End With
 
-        Cursor.Current = strCurs
+        Cursor.Current = oldCursor
     End Sub
 
     ' See webreference (proxy) folder to view this methods used by this proxy
     Private Sub cmbApache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbApache.Click
         Dim prxApache As New ChicagoTraffic.ChicagoTravelTimesService
-        Dim strCurs As Cursor = Cursor.Current
+        Dim oldCursor As Cursor = Cursor.Current
 
         Cursor.Current = Cursors.WaitCursor
         Application.DoEvents()
@@ -74,19 +74,19 @@ Partial Public Class frmInterop
         ' expanded.
         txtApacheResp.Text = Replace(prxApache.GetTravelTimes(), vbLf, strCrLf)
 
-        Cursor.Current = strCurs
+        Cursor.Current = oldCursor
     End Sub
 
     ' See webreference (proxy) folder to view this methods used by this proxy
     Private Sub cmbApache2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbApache2.Click
         Dim prxApache2 As New CaliforniaTraffic.CATrafficService
-        Dim strCurs As Cursor = Cursor.Current
+        Dim oldCursor As Cursor = Cursor.Current
 
         Cursor.Current = Cursors.WaitCursor
         Application.DoEvents()
 
         txtApacheCA.Text = "Traffic restrictions" & Replace(prxApache2.getTraffic(txtHighway.Text), vbLf, strCrLf)
 
-        Cursor.Current = strCurs
+        Cursor.Current = oldCursor
     End Sub
 End Class
