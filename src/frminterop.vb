@@ -35,8 +35,8 @@ Partial Public Class frmInterop
 
     ' See webreference (proxy) folder to view this methods used by this proxy
     Private Sub cmbCapeClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbCapeClear.Click
-        Dim prxCape As New CapeClearWeather.WeatherSummary
-        Dim prxAppCape As New CapeClearWeather.AirportWeather
+        Dim summary As CapeClearWeather.WeatherSummary
+        Dim prxCape As New CapeClearWeather.AirportWeather
         Dim oldCursor As Cursor = Cursor.Current
 
         Cursor.Current = Cursors.WaitCursor
@@ -46,17 +46,17 @@ Partial Public Class frmInterop
         Application.DoEvents()
 
         With txtCapeResp
-            prxCape = prxAppCape.getSummary(txtCapeReq.Text)
+            summary = prxCape.getSummary(txtCapeReq.Text)
 
-            .Text = "Location: " & prxCape.location & strCrLf
-            .Text &= "Temperature: " & prxCape.temp & strCrLf
-            .Text &= "Sky condition: " & prxCape.sky & strCrLf
-            .Text &= "Wind: " & prxCape.wind & strCrLf
-            .Text &= "Visibility: " & prxCape.visibility & strCrLf
-            .Text &= "Barometric pressure: " & prxCape.pressure & strCrLf
-            .Text &= "Humidity: " & prxCape.humidity
+            .Text = "Location: " & summary.location & strCrLf
+            .Text &= "Temperature: " & summary.temp & strCrLf
+            .Text &= "Sky condition: " & summary.sky & strCrLf
+            .Text &= "Wind: " & summary.wind & strCrLf
+            .Text &= "Visibility: " & summary.visibility & strCrLf
+            .Text &= "Barometric pressure: " & summary.pressure & strCrLf
+            .Text &= "Humidity: " & summary.humidity
 
-            txtSky.Text = prxAppCape.getSkyConditions(txtCapeReq.Text)
+            txtSky.Text = prxCape.getSkyConditions(txtCapeReq.Text)
         End With
 
         Cursor.Current = oldCursor
